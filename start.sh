@@ -5,8 +5,8 @@ set -euo pipefail
 cd "$(dirname "$0")"
 top=$PWD
 run=$top/.run
-page_port=${PAGE_PORT:-8089}
-fastcgi_port=${FASTCGI_PORT:-9089}
+page_port=8089
+fastcgi_port=9089
 sql_port=$(sed -n 's/.*Data Source=127\.0\.0\.1,\([0-9]*\).*/\1/p' site/web.config)
 
 stop() {

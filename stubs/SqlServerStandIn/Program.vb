@@ -40,7 +40,7 @@ Module Program
     Private Sub Serve(client As TcpClient)
         Using connection As TcpClient = client, database As New SqliteConnection(DatabaseConnectionString)
             database.Open()
-            Dim stream As NetworkStream = client.GetStream()
+            Dim stream As NetworkStream = connection.GetStream()
             Try
                 Do
                     Dim type As Byte
@@ -121,11 +121,15 @@ Module Program
         If nameLength = &HFFFF Then reader.ReadUInt16() Else reader.ReadBytes(nameLength * 2)
         reader.ReadUInt16()
         Dim parameters As New List(Of SqliteParameter)
-        Do While reader.BaseStream.Position < message.Length
-            Dim name As String = Encoding.Unicode.GetString(reader.ReadBytes(reader.ReadByte() * 2))
-            reader.ReadByte()
-            parameters.Add(New SqliteParameter(name, If(ReadValue(reader), DBNull.Value)))
-        Loop
+        Try
+            Do While reader.BaseStream.Position < message.Length
+                Dim name As String = Encoding.Unicode.GetString(reader.ReadBytes(reader.ReadByte() * 2))
+                reader.ReadByte()
+                parameters.Add(New SqliteParameter(name, If(ReadValue(reader), DBNull.Value)))
+            Loop
+        Catch ex As NotSupportedException
+            Return Failure(ex.Message, True)
+        End Try
         Return Execute(database, CStr(parameters(0).Value), parameters.Skip(2).ToList(), True)
     End Function
 
@@ -150,8 +154,7 @@ Module Program
         End Select
     End Function
 
-    ' Runs the statement on SQLite: its rows as COLMETADATA and ROW tokens, then DONE with the row count;
-    ' a failure as ERROR, then DONE with its error bit.
+    ' Runs the statement on SQLite: its rows as COLMETADATA and ROW tokens, then DONE with the row count.
     Private Function Execute(database As SqliteConnection, statement As String, parameters As List(Of SqliteParameter), rpc As Boolean) As Byte()
         Dim response As New MemoryStream()
         Dim writer As New BinaryWriter(response, Encoding.Unicode)
@@ -174,20 +177,28 @@ Module Program
                     End If
                 End Using
             End Using
-        Catch ex As Exception When TypeOf ex Is SqliteException OrElse TypeOf ex Is NotSupportedException
-            response.SetLength(0)
-            WriteToken(writer, &HAA, Sub(body)
-                                         body.Write(50000)
-                                         body.Write(CByte(1))
-                                         body.Write(CByte(16))
-                                         body.Write(CUShort(ex.Message.Length))
-                                         body.Write(Encoding.Unicode.GetBytes(ex.Message))
-                                         WriteBVarChar(body, "SqlServerStandIn")
-                                         WriteBVarChar(body, "")
-                                         body.Write(1)
-                                     End Sub)
-            WriteDone(writer, doneToken, &H2, 0)
+        Catch ex As SqliteException
+            Return Failure(ex.Message, rpc)
         End Try
+        If rpc Then WriteDone(writer, &HFE, 0, 0)
+        Return response.ToArray()
+    End Function
+
+    ' A failed request: ERROR, then DONE with its error bit.
+    Private Function Failure(message As String, rpc As Boolean) As Byte()
+        Dim response As New MemoryStream()
+        Dim writer As New BinaryWriter(response, Encoding.Unicode)
+        WriteToken(writer, &HAA, Sub(body)
+                                     body.Write(50000)
+                                     body.Write(CByte(1))
+                                     body.Write(CByte(16))
+                                     body.Write(CUShort(message.Length))
+                                     body.Write(Encoding.Unicode.GetBytes(message))
+                                     WriteBVarChar(body, "SqlServerStandIn")
+                                     WriteBVarChar(body, "")
+                                     body.Write(1)
+                                 End Sub)
+        WriteDone(writer, If(rpc, &HFFUS, &HFDUS), &H2, 0)
         If rpc Then WriteDone(writer, &HFE, 0, 0)
         Return response.ToArray()
     End Function

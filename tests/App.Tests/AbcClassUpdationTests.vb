@@ -2,8 +2,8 @@
 Imports Microsoft.Data.Sqlite
 
 Public Class AbcClassUpdationTests
-    Private Shared ReadOnly Database As String = If(Environment.GetEnvironmentVariable("STANDIN_DATABASE"),
-        IO.Path.Combine(AppContext.BaseDirectory, "../../../../../.run/PharmacyStore.db"))
+    ' The database file that start.sh has the stand-in build in .run/.
+    Private Shared ReadOnly Database As String = IO.Path.Combine(AppContext.BaseDirectory, "../../../../../.run/PharmacyStore.db")
 
     ' Ticks Tablets and Injections, enters November 2026 and presses Show.
     Private Shared Function ShowNovember(Optional categories As String() = Nothing) As PageClient

@@ -1,6 +1,6 @@
 ' Drives the served page as a browser's form does: it keeps the last response and posts its fields back.
 Public Class PageClient
-    Public Shared ReadOnly Url As String = If(Environment.GetEnvironmentVariable("PAGE_URL"), "http://127.0.0.1:8089/PharmacyStore/AbcClassUpdation.aspx")
+    Public Const Url As String = "http://127.0.0.1:8089/PharmacyStore/AbcClassUpdation.aspx"
     Private Shared ReadOnly Client As New HttpClient()
 
     Public Property Html As String
