@@ -37,7 +37,7 @@ Public Class pharmacystore_abcclassupdation_aspx
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control3() As HtmlTitle
         Dim __ctrl As New HtmlTitle()
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New LiteralControl("ABC Class Updation"))
         Return __ctrl
     End Function
@@ -82,7 +82,7 @@ Public Class pharmacystore_abcclassupdation_aspx
         Dim __ctrl As New HtmlHead("head")
         Dim titleCtrl As HtmlTitle = Me.__BuildControl__control3()
         Dim jqueryUiLink, listboxLink, styleLink, patientRecordLink As HtmlLink
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(titleCtrl)
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 534, True))
         jqueryUiLink = Me.__BuildControl__control4()
@@ -108,7 +108,7 @@ Public Class pharmacystore_abcclassupdation_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control8(ByVal __ctrl As Control)
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                <div class=""divLoadStatus"" style=""top: 4px"">" & vbCrLf & "                    Working...Please Wait..." & vbCrLf & "                </div>" & vbCrLf & "            "))
     End Sub
 
@@ -147,7 +147,7 @@ Public Class pharmacystore_abcclassupdation_aspx
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control10(ByVal __ctrl As Control)
         Dim selectAllCheck As CheckBox
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(12482, 701, True))
         selectAllCheck = Me.__BuildControl__control11()
         __parser.AddParsedSubObject(selectAllCheck)
@@ -204,7 +204,7 @@ Public Class pharmacystore_abcclassupdation_aspx
         Dim descriptionLiteral As DataBoundLiteralControl = Me.__BuildControl__control13()
         Dim catCodeHidden As HtmlInputHidden
         Dim rowSelectCheck As CheckBox
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(descriptionLiteral)
         catCodeHidden = Me.__BuildControl__control14()
         __parser.AddParsedSubObject(catCodeHidden)
@@ -216,7 +216,7 @@ Public Class pharmacystore_abcclassupdation_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control16(ByVal __ctrl As Control)
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                </tbody>" & vbCrLf & "                                                </table>" & vbCrLf & "                                            "))
     End Sub
 
@@ -307,7 +307,7 @@ Public Class pharmacystore_abcclassupdation_aspx
         Dim fromDateText, toDateText As HtmlInputText
         Dim dateLabel As Label
         Dim showButton, cancelButton As Button
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(13482, 411, True))
         categoryRepeater = Me.__BuildControlrptCategory()
         __parser.AddParsedSubObject(categoryRepeater)
@@ -332,7 +332,7 @@ Public Class pharmacystore_abcclassupdation_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control17(ByVal __ctrl As Control)
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(17108, 2101, True))
     End Sub
 
@@ -520,7 +520,7 @@ Public Class pharmacystore_abcclassupdation_aspx
         Dim classHidden As HtmlInputHidden
         Dim classCombo As DropDownList
         Dim stockLiteral As DataBoundLiteralControl
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(rowStartLiteral)
         itemLabel = Me.__BuildControl__control20()
         __parser.AddParsedSubObject(itemLabel)
@@ -543,7 +543,7 @@ Public Class pharmacystore_abcclassupdation_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control31(ByVal __ctrl As Control)
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </tbody>" & vbCrLf & "                                    </table>" & vbCrLf & "                                "))
     End Sub
 
@@ -607,7 +607,7 @@ Public Class pharmacystore_abcclassupdation_aspx
         CType(__ctrl, IAttributeAccessor).SetAttribute("style", "width: 100%; /* padding: 16px; *//* margin-left: 8px; *//* border: solid 1px; */height: 100%; /* border-color: #824208; */box-sizing: border-box;")
         Dim classRepeater As Repeater
         Dim saveButton, backButton, windowCloseButton As Button
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        <div id=""DivRpt"" class=""LGBorder"" style=""width: 100%; box-sizing: border-box; overflow: auto; margin-left: 0px; margin-top: 3px;"">" & vbCrLf & "                            "))
         classRepeater = Me.__BuildControlrptAbcClassUpdation()
         __parser.AddParsedSubObject(classRepeater)
@@ -639,7 +639,7 @@ Public Class pharmacystore_abcclassupdation_aspx
         Dim focusHidden As HtmlInputHidden
         Dim summaryDiv, entryDiv As HtmlGenericControl
         Dim categoryCodeHidden As HtmlInputHidden
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
         focusHidden = Me.__BuildControlhidFocus()
         __parser.AddParsedSubObject(focusHidden)
@@ -672,7 +672,7 @@ Public Class pharmacystore_abcclassupdation_aspx
         Dim scriptManagerCtrl As ScriptManager
         Dim progressCtrl As UpdateProgress
         Dim panelCtrl As UpdatePanel
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        "))
         scriptManagerCtrl = Me.__BuildControlScriptManager1()
         __parser.AddParsedSubObject(scriptManagerCtrl)
@@ -691,7 +691,7 @@ Public Class pharmacystore_abcclassupdation_aspx
         Me.InitializeCulture()
         Dim headCtrl As HtmlHead
         Dim formCtrl As HtmlForm
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf))
         headCtrl = Me.__BuildControl__control2()
         __parser.AddParsedSubObject(headCtrl)
